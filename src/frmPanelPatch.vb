@@ -22,6 +22,7 @@ Public Class frmPanelPatch
                     Exit Sub
                 End If
                 With frmPatchMaster
+                    .MdiParent = MDI
                     .Show()
                     .Focus()
                 End With
@@ -209,6 +210,7 @@ Public Class frmPanelPatch
             Exit Sub
         End If
         With frmPatchMaster
+            .MdiParent = MDI
             .Show()
             .Edit(grd(cols.colPatchID, e.RowIndex).Value)
             .Focus()

@@ -1,0 +1,5 @@
+Module Program
+    Sub Main()
+        Application.Run(frmLogin)
+    End Sub
+End Module

@@ -1,0 +1,16 @@
+-- The patch library: database, tables and the account that App.config names.
+CREATE DATABASE IF NOT EXISTS online;
+CREATE USER IF NOT EXISTS 'online'@'localhost' IDENTIFIED BY 'online';
+GRANT ALL PRIVILEGES ON online.* TO 'online'@'localhost';
+USE online;
+CREATE TABLE IF NOT EXISTS Users (
+    UserName VARCHAR(50) NOT NULL PRIMARY KEY,
+    Password VARCHAR(50) NOT NULL
+);
+CREATE TABLE IF NOT EXISTS PatchMaster (
+    PatchID INT AUTO_INCREMENT PRIMARY KEY,
+    PatchTitle VARCHAR(255) NOT NULL,
+    Sql_ TEXT NOT NULL,
+    dbObject VARCHAR(255) NOT NULL,
+    Dated DATETIME
+);
