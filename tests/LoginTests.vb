@@ -1,0 +1,51 @@
+''' <summary>Jobs 1-3: start, log in, the main window.</summary>
+Public Module LoginTests
+    Private Sub AddUser()
+        Mysql("replace into Users (UserName, Password) values ('tester', 'pa''ss')")
+    End Sub
+
+    Private Sub LoginAs(user As String, password As String)
+        Forms.frmLogin.Show()
+        Forms.frmLogin.txtUserName.Text = user
+        Forms.frmLogin.txtPassword.Text = password
+        Forms.frmLogin.cmdLogin.PerformClick()
+    End Sub
+
+    Public Sub StartShowsLoginAndEscapeQuits()
+        Dim seen As Boolean
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   timer.Stop()
+                                   seen = Forms.frmLogin.Visible
+                                   Press(Forms.frmLogin, Keys.Escape)
+                               End Sub
+        timer.Start()
+        online.Program.Main()
+        Check(seen, "frmLogin was not shown")
+        Check(Forms.frmLogin.Visible = False, "a new login window should not be shown")
+    End Sub
+
+    Public Sub BlankUserNameIsRefused()
+        AddUser()
+        Dim messages As New List(Of String)
+        WithDialogs(Sub() LoginAs("  ", "pa'ss"), Ok(messages))
+        Same("User name cannot be blank !", messages.Single(), "message")
+        Check(Not Forms.MDI.Visible, "MDI shown")
+    End Sub
+
+    Public Sub WrongPasswordIsRefused()
+        Dim messages As New List(Of String)
+        WithDialogs(Sub() LoginAs("tester", "wrong"), Ok(messages))
+        Same("Invalid user name and password", messages.Single(), "message")
+        Check(Not Forms.MDI.Visible, "MDI shown")
+    End Sub
+
+    Public Sub UserLogsInAndMainWindowOpensPatchPanel()
+        AddUser()
+        LoginAs("tester", "pa'ss")
+        Check(Forms.MDI.Visible And Not Forms.frmLogin.Visible, "MDI should replace the login")
+        Same("Ready", Forms.MDI.lblStatus.Text, "status")
+        Forms.MDI.mnuPatchPanel.PerformClick()
+        Check(Forms.frmPanelPatch.Visible And Forms.frmPanelPatch.MdiParent Is Forms.MDI, "patch panel is an MDI child")
+    End Sub
+End Module

@@ -1,0 +1,2 @@
+Public Module PatchTests
+End Module

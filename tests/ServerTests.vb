@@ -1,0 +1,2 @@
+Public Module ServerTests
+End Module
