@@ -1,6 +1,7 @@
 ''' <summary>
-''' Both buttons hide instead of closing, so the public fields stay readable on this instance. Each
-''' field holds its part of the statement as it stands, or "" where nothing was given.
+''' Both buttons end the dialog through DialogResult, as frmServerSelection does, so the public fields
+''' stay readable on this instance. Each field holds its part of the statement as it stands, or ""
+''' where nothing was given.
 ''' </summary>
 Public Class frmFieldMaker
     Public propTable As String
@@ -21,7 +22,7 @@ Public Class frmFieldMaker
             propFieldSize = IIf(Trim(txtFieldSize.Text) = "", "", "(" & Trim(txtFieldSize.Text) & ")")
             propNotNull = IIf(chkNotNull.Checked, "not null", "")
             propDefaultValue = IIf(Trim(txtDefaultValue.Text) = "", "", "default " & Trim(txtDefaultValue.Text))
-            Me.Hide()
+            Me.DialogResult = DialogResult.OK
         End If
     End Sub
 
@@ -32,6 +33,6 @@ Public Class frmFieldMaker
         propFieldSize = ""
         propNotNull = ""
         propDefaultValue = ""
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 End Class

@@ -1,8 +1,9 @@
 Imports System.IO
 Imports System.Net
 ''' <summary>
-''' Both buttons hide instead of closing, so the public fields stay readable on this instance. Close
-''' clears propServerName.
+''' Both buttons end the dialog through DialogResult, which hides it without disposing it, so the
+''' public fields stay readable on this instance (Hide alone leaves the other windows disabled under
+''' Mono). Close clears propServerName.
 ''' </summary>
 Public Class frmServerSelection
     Public cls As New Connection
@@ -28,7 +29,7 @@ Public Class frmServerSelection
                 PROPSERVER_SQL_USER_PASS = "<LOCAL_SQL_PASSWORD>"
                 PROPSERVER_SQL_DATABASE = txtCompSelection.Text
             End If
-            Me.Hide()
+            Me.DialogResult = DialogResult.OK
         End If
     End Sub
 
@@ -46,7 +47,7 @@ Public Class frmServerSelection
 
     Private Sub cmdClose_Click(sender As Object, e As EventArgs) Handles cmdClose.Click
         propServerName = ""
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub txtCompSelection_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCompSelection.KeyDown
