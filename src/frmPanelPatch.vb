@@ -127,6 +127,8 @@ Public Class frmPanelPatch
             vSqlPass = .PROPSERVER_SQL_USER_PASS
             vSqlDB = .PROPSERVER_SQL_DATABASE
         End With
+        ' Close empties the server name; an empty Data Source would reach the local default server.
+        If vSever = "" Then Exit Sub
         patchDatabaseUpdations(vSever, vSqlUser, vSqlPass, vSqlDB)
     End Sub
 

@@ -40,16 +40,17 @@ Public Module Harness
         If Not Equals(expected, actual) Then Throw New Exception(what & ": expected <" & CStr(expected) & "> but was <" & CStr(actual) & ">")
     End Sub
 
-    ''' <summary>Runs action while each modal dialog that opens is handed to the next handler, in order.</summary>
+    ''' <summary>Runs action while each modal dialog that opens is handed to the next handler, in order; others fail.</summary>
     Sub WithDialogs(action As Action, ParamArray handlers As Action(Of Form)())
         Dim queue As New Queue(Of Action(Of Form))(handlers)
         Dim handled As New HashSet(Of Form)
+        Dim unexpected As New List(Of String)
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
                                    Dim dialog = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not handled.Contains(f))
-                                   If dialog Is Nothing OrElse queue.Count = 0 Then Return
+                                   If dialog Is Nothing Then Return
                                    handled.Add(dialog)
-                                   queue.Dequeue()(dialog)
+                                   If queue.Count > 0 Then queue.Dequeue()(dialog) Else unexpected.Add(dialog.Text & CStr(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(dialog))) : dialog.Close()
                                End Sub
         timer.Start()
         Try
@@ -58,6 +59,7 @@ Public Module Harness
             timer.Dispose()
         End Try
         Check(queue.Count = 0, queue.Count & " expected dialog(s) did not open")
+        Check(unexpected.Count = 0, "unexpected dialog(s): " & String.Join(", ", unexpected))
     End Sub
 
     ''' <summary>Answers a message box with its first button, adding its text to messages.</summary>

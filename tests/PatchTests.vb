@@ -2,13 +2,13 @@
 Public Module PatchTests
     Private ReadOnly Token As String = "tok" & Now.Ticks
 
-    Private Function Panel() As frmPanelPatch
+    Friend Function Panel() As frmPanelPatch
         Forms.MDI.Show()
         Forms.MDI.mnuPatchPanel.PerformClick()
         Return Forms.frmPanelPatch
     End Function
 
-    Private Function AddPatches(count As Integer, Optional title As String = Nothing) As Integer
+    Friend Function AddPatches(count As Integer, Optional title As String = Nothing) As Integer
         For i = 1 To count
             Mysql("insert into PatchMaster (PatchTitle, Sql_, dbObject, Dated) values (@0, @1, @2, now())", If(title, Token & " title " & i), "alter table t" & i & " add " & Token & " int", "Table" & i & Token)
         Next
@@ -16,7 +16,7 @@ Public Module PatchTests
     End Function
 
     ''' <summary>Refreshes with the given filter boxes and returns the PatchID column of the grid.</summary>
-    Private Function Refresh(title As String, Optional id As String = "", Optional table As String = "", Optional sql As String = "", Optional lastTen As Boolean = False) As List(Of Integer)
+    Friend Function Refresh(title As String, Optional id As String = "", Optional table As String = "", Optional sql As String = "", Optional lastTen As Boolean = False) As List(Of Integer)
         With Panel()
             .txtPatchTitle.Text = title
             .txtPatchID.Text = id
