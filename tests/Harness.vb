@@ -28,6 +28,8 @@ Public Module Harness
                 End Try
             Next
         Next
+        PatchTests.CleanUp()
+        ServerTests.CleanUp()
         Console.WriteLine(passed & " passed, " & failed & " failed")
         Return If(failed = 0, 0, 1)
     End Function

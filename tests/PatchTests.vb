@@ -2,6 +2,10 @@
 Public Module PatchTests
     Private ReadOnly Token As String = "tok" & Now.Ticks
 
+    Friend Sub CleanUp()
+        Mysql("delete from PatchMaster where PatchTitle like @0", "%" & Token & "%")
+    End Sub
+
     Friend Function Panel() As frmPanelPatch
         Forms.MDI.Show()
         Forms.MDI.mnuPatchPanel.PerformClick()

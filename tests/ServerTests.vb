@@ -25,6 +25,15 @@ Public Module ServerTests
         prepared = True
     End Sub
 
+    Friend Sub CleanUp()
+        Mysql("delete from PatchMaster where PatchTitle = @0", "run " & Token)
+        If Not prepared Then Return
+        For Each suffix In {"2009", "2011", "2012"}
+            Sql("master", "drop database " & Token & suffix)
+        Next
+        Sql("Elririo", "delete from CompanyDetails where DatabaseName like '" & Token & "%'")
+    End Sub
+
     Private Function Marks(year As String) As Integer
         Return CInt(Sql(Token & year, "select count(*) from marker where id = 7"))
     End Function
