@@ -25,6 +25,25 @@ Public Module LoginTests
         Check(Forms.frmLogin.Visible = False, "a new login window should not be shown")
     End Sub
 
+    Public Sub ClosingTheMainWindowEndsTheProgram()
+        AddUser()
+        Dim stuck As Boolean
+        Dim timer As New Timer With {.Interval = 200}
+        AddHandler timer.Tick, Sub()
+                                   If Forms.frmLogin.Visible Then
+                                       LoginAs("tester", "pa'ss")
+                                       Forms.MDI.Close()
+                                   Else
+                                       stuck = True
+                                       Forms.frmLogin.Dispose()
+                                   End If
+                               End Sub
+        timer.Start()
+        online.Program.Main()
+        timer.Dispose()
+        Check(Not stuck, "the program went on after its main window closed")
+    End Sub
+
     Public Sub BlankUserNameIsRefused()
         AddUser()
         Dim messages As New List(Of String)
