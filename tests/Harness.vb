@@ -50,7 +50,8 @@ Public Module Harness
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
                                    Dim dialog = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not handled.Contains(f))
-                                   If dialog Is Nothing Then Return
+                                   ' Under a window manager, a dialog takes its clicks once it is the active window.
+                                   If dialog Is Nothing OrElse (Form.ActiveForm IsNot Nothing AndAlso Form.ActiveForm IsNot dialog) Then Return
                                    handled.Add(dialog)
                                    If queue.Count > 0 Then queue.Dequeue()(dialog) Else unexpected.Add(dialog.Text & CStr(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(dialog))) : dialog.Close()
                                End Sub

@@ -11,17 +11,23 @@ Public Module LoginTests
         Forms.frmLogin.cmdLogin.PerformClick()
     End Sub
 
-    Public Sub StartShowsLoginAndEscapeQuits()
-        Dim seen As Boolean
-        Dim timer As New Timer With {.Interval = 100}
+    Public Sub StartShowsLoginWhereEnterMovesOnAndEscapeQuits()
+        Dim seen As New List(Of String)
+        Dim timer As New Timer With {.Interval = 300}
         AddHandler timer.Tick, Sub()
-                                   timer.Stop()
-                                   seen = Forms.frmLogin.Visible
-                                   Press(Forms.frmLogin, Keys.Escape)
+                                   If seen.Count = 0 Then
+                                       seen.Add(Forms.frmLogin.Visible & " " & (Form.ActiveForm Is Forms.frmLogin))
+                                       Forms.frmLogin.txtUserName.Focus()
+                                       SendKeys.Send("{ENTER}")
+                                   Else
+                                       timer.Stop()
+                                       seen.Add(Forms.frmLogin.ActiveControl.Name)
+                                       Press(Forms.frmLogin, Keys.Escape)
+                                   End If
                                End Sub
         timer.Start()
         online.Program.Main()
-        Check(seen, "frmLogin was not shown")
+        Same("True True|txtPassword", String.Join("|", seen), "login shown and active | focus after Enter")
         Check(Forms.frmLogin.Visible = False, "a new login window should not be shown")
     End Sub
 
