@@ -34,7 +34,9 @@ Public Class frmServerSelection
     End Sub
 
     Private Sub frmFieldMaker_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Each line of Elririo.txt becomes one server entry.
+        ' Each line of Elririo.txt becomes one server entry. Mono raises Load at each ShowDialog, so the
+        ' list is filled anew.
+        cboServerList.Items.Clear()
         If File.Exists(Application.StartupPath & "\Elririo.txt") Then
             cboServerList.Items.AddRange(File.ReadAllLines(Application.StartupPath & "\Elririo.txt"))
         End If

@@ -133,6 +133,7 @@ Public Module ServerTests
                     End Sub)
         Same(Token & "2012|" & Token & "2011|", String.Join("|", picked), "picked")
         Same(1, messages.Count, "error for Enter with nothing chosen")
+        Same(1, Forms.frmServerSelection.cboServerList.Items.Count, "servers listed once")
     End Sub
 
     Public Sub PickListFromAnySqlOnMaster()
