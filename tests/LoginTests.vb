@@ -13,13 +13,16 @@ Public Module LoginTests
 
     Public Sub StartShowsLoginWhereEnterMovesOnAndEscapeQuits()
         Dim seen As New List(Of String)
-        Dim timer As New Timer With {.Interval = 300}
+        Dim ticks As Integer
+        Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
+                                   ticks += 1
+                                   If seen.Count = 0 And ticks < 30 And Form.ActiveForm IsNot Forms.frmLogin Then Return
                                    If seen.Count = 0 Then
                                        seen.Add(Forms.frmLogin.Visible & " " & (Form.ActiveForm Is Forms.frmLogin))
                                        Forms.frmLogin.txtUserName.Focus()
                                        SendKeys.Send("{ENTER}")
-                                   Else
+                                   ElseIf Forms.frmLogin.ActiveControl Is Forms.frmLogin.txtPassword Or ticks > 40 Then
                                        timer.Stop()
                                        seen.Add(Forms.frmLogin.ActiveControl.Name)
                                        Press(Forms.frmLogin, Keys.Escape)
