@@ -53,7 +53,7 @@ Public Module Harness
                                    ' Under a window manager, a dialog takes its clicks once it is the active window.
                                    If dialog Is Nothing OrElse (Form.ActiveForm IsNot Nothing AndAlso Form.ActiveForm IsNot dialog) Then Return
                                    handled.Add(dialog)
-                                   If queue.Count > 0 Then queue.Dequeue()(dialog) Else unexpected.Add(dialog.Text & CStr(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(dialog))) : dialog.Close()
+                                   If queue.Count > 0 Then queue.Dequeue()(dialog) Else unexpected.Add(dialog.Text & " " & MessageText(dialog)) : dialog.Close()
                                End Sub
         timer.Start()
         Try
@@ -68,9 +68,14 @@ Public Module Harness
     ''' <summary>Answers a message box with its first button, adding its text to messages.</summary>
     Function Ok(messages As List(Of String)) As Action(Of Form)
         Return Sub(box)
-                   messages.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+                   messages.Add(MessageText(box))
                    box.Controls.OfType(Of Button).First().PerformClick()
                End Sub
+    End Function
+
+    ''' <summary>The text of a Mono message box; Nothing for other forms.</summary>
+    Function MessageText(box As Form) As String
+        Return CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(box))
     End Function
 
     ''' <summary>Answers an InputBox with text.</summary>
