@@ -16,7 +16,8 @@ Public Class Connection
 
     Private conMysql As New MySqlConnection(ConfigurationManager.ConnectionStrings("Mysql").ConnectionString)
     Private conSql As SqlConnection
-    ' Values of the conditions made by getSQL and getWildCardSQL, passed with the next Return_DataSet_Mysql.
+    ' Values of the conditions made by getSQL and getWildCardSQL, passed with the next Return_DataSet_Mysql
+    ' or dropped by CloseConnection_Mysql.
     Private mysqlParameters As New List(Of MySqlParameter)
 
     Public Function checkBlankTextBox(ByVal txt As TextBox, ByVal message As String) As Boolean
@@ -33,6 +34,7 @@ Public Class Connection
     End Sub
 
     Public Sub CloseConnection_Mysql()
+        mysqlParameters.Clear()
         conMysql.Close()
     End Sub
 

@@ -28,6 +28,7 @@ Public Module Harness
                 End Try
             Next
         Next
+        LoginTests.CleanUp()
         PatchTests.CleanUp()
         ServerTests.CleanUp()
         Console.WriteLine(passed & " passed, " & failed & " failed")

@@ -4,6 +4,10 @@ Public Module LoginTests
         Mysql("replace into Users (UserName, Password) values ('tester', 'pa''ss')")
     End Sub
 
+    Friend Sub CleanUp()
+        Mysql("delete from Users where UserName = 'tester'")
+    End Sub
+
     Private Sub LoginAs(user As String, password As String)
         Forms.frmLogin.Show()
         Forms.frmLogin.txtUserName.Text = user
