@@ -29,6 +29,13 @@ Public Class Connection
         Return True
     End Function
 
+    ''' <summary>The SHA-256 of text's UTF-8 bytes in lower-case hex, as MySQL's SHA2(text, 256) gives it.</summary>
+    Public Function Sha256Hex(ByVal text As String) As String
+        Using sha As Security.Cryptography.SHA256 = Security.Cryptography.SHA256.Create()
+            Return BitConverter.ToString(sha.ComputeHash(System.Text.Encoding.UTF8.GetBytes(text))).Replace("-", "").ToLower()
+        End Using
+    End Function
+
     Public Sub OpenConnection_Mysql()
         If conMysql.State <> ConnectionState.Open Then conMysql.Open()
     End Sub

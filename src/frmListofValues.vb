@@ -41,7 +41,7 @@ Public Class frmListofValues
             ListOfValueItem = lsd
 
             If Me.lstItems.ValueMember <> "" Then
-                ListOfValueItemID = CInt(lsd1)
+                ListOfValueItemID = CLng(lsd1)
             End If
             Me.Close()
         End If
@@ -70,10 +70,10 @@ Err_Clear:
                 ssql = ssql & " order by " & ORDERBY
             End If
         Else
-            ssql = "sp_helpdb"
+            ssql = vsql
         End If
 
-        Me.cls.openConnection_sql(cls.SERVER_NAME, "Elririo", "SA", "YOUR_DB_PASSWORD")
+        Me.cls.openConnection_sql(cls.SERVER_NAME, "Elririo", ConfigurationManager.AppSettings("SqlUser"), ConfigurationManager.AppSettings("SqlPassword"))
         Dim vDs As New DataSet
         vDs = cls.Return_DataSet_Sql(ssql)
 
@@ -101,7 +101,7 @@ Err_Clear:
         ssql = vsql
 
         Dim vDs As New DataSet
-        Me.cls.openConnection_sql(cls.SERVER_NAME, "Master", "SA", "YOUR_DB_PASSWORD")
+        Me.cls.openConnection_sql(cls.SERVER_NAME, "Master", ConfigurationManager.AppSettings("SqlUser"), ConfigurationManager.AppSettings("SqlPassword"))
 
         vDs = New DataSet
         vDs = cls.Return_DataSet_Sql(ssql)

@@ -64,7 +64,7 @@ Partial Class frmLogin
         '
         Me.txtPassword.BackColor = System.Drawing.Color.White
         Me.txtPassword.Font = New System.Drawing.Font("Open Sans", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtPassword.ForeColor = System.Drawing.Color.White
+        Me.txtPassword.ForeColor = System.Drawing.Color.Black
         Me.txtPassword.Location = New System.Drawing.Point(299, 106)
         Me.txtPassword.Name = "txtPassword"
         Me.txtPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
@@ -75,7 +75,7 @@ Partial Class frmLogin
         '
         Me.txtUserName.BackColor = System.Drawing.Color.White
         Me.txtUserName.Font = New System.Drawing.Font("Open Sans", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtUserName.ForeColor = System.Drawing.Color.White
+        Me.txtUserName.ForeColor = System.Drawing.Color.Black
         Me.txtUserName.Location = New System.Drawing.Point(299, 62)
         Me.txtUserName.Name = "txtUserName"
         Me.txtUserName.Size = New System.Drawing.Size(247, 22)

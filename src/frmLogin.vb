@@ -32,7 +32,7 @@ Public Class frmLogin
         Dim str As String
         Dim ds As DataSet
 
-        str = "select u.* from Users u where u.UserName = '" & MySqlHelper.EscapeString(Trim(txtUserName.Text)) & "' and u.Password = '" & MySqlHelper.EscapeString(txtPassword.Text) & "' "
+        str = "select u.* from Users u where u.UserName = '" & MySqlHelper.EscapeString(Trim(txtUserName.Text)) & "' and u.Password = SHA2(CONCAT(u.UserName, '" & MySqlHelper.EscapeString(txtPassword.Text) & "'), 256) "
         cls.OpenConnection_Mysql()
         ds = cls.Return_DataSet_Mysql(str)
 

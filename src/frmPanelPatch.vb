@@ -18,7 +18,7 @@ Public Class frmPanelPatch
             If e.Shift = True And e.KeyCode = Keys.N Then
                 Dim Pass As String = InputBox("Enter Password", "Password")
                 If Pass = "" Then Exit Sub
-                If Pass <> Format(Now.Date, "ddMMyyyy").ToString & Now.Hour Then
+                If cls.Sha256Hex(Pass) <> ConfigurationManager.AppSettings("PatchPassword") Then
                     Exit Sub
                 End If
                 With frmPatchMaster
@@ -208,7 +208,7 @@ Public Class frmPanelPatch
         If e.RowIndex < 0 Then Exit Sub
         Dim Pass As String = InputBox("Enter Password", "Password", "")
         If Pass = "" Then Exit Sub
-        If Pass <> Format(Now.Date, "ddMMyyyy").ToString & Now.Hour Then
+        If cls.Sha256Hex(Pass) <> ConfigurationManager.AppSettings("PatchPassword") Then
             Exit Sub
         End If
         With frmPatchMaster

@@ -4,7 +4,7 @@ Public Class frmPatchMaster
     Public cls As New Connection
     Private Sub cmdNewField_Click(sender As Object, e As EventArgs) Handles cmdNewField.Click
         With frmFieldMaker
-            .ShowDialog()
+            If .ShowDialog() <> DialogResult.OK Then Exit Sub
             ' The dialog is modal, so its properties are read after it closes. A line break is
             ' added only when the box already holds non-blank text, so each generated statement
             ' starts on its own line.
@@ -86,7 +86,8 @@ Public Class frmPatchMaster
     End Sub
 
     Private Sub cmdDelete_Click(sender As Object, e As EventArgs) Handles cmdDelete.Click
-        ' An empty ID box reads as 0 here.
+        ' With no patch loaded (an empty ID box reads as 0) there is nothing to delete.
+        If Val(txtPatchID.Text) = 0 Then Exit Sub
         Dim strSql As String = "Delete from PatchMaster where PatchID =" & Val(txtPatchID.Text)
         cls.Execute_Mysql(strSql)
         MsgBox("Patch Deleted", vbInformation, "Patch Delete")

@@ -87,10 +87,8 @@ Public Module Harness
                End Sub
     End Function
 
-    ''' <summary>The password of the hour that the patch panel asks for.</summary>
-    Function HourPassword() As String
-        Return Format(Now.Date, "ddMMyyyy") & Now.Hour
-    End Function
+    ''' <summary>The password that opens the patch editor, whose SHA-256 src/App.config holds.</summary>
+    Public Const PatchPassword As String = "patches"
 
     Sub Press(target As Control, key As Keys)
         Invoke(target, "OnKeyDown", New KeyEventArgs(key))

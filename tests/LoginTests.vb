@@ -1,7 +1,7 @@
 ''' <summary>Jobs 1-3: start, log in, the main window.</summary>
 Public Module LoginTests
     Private Sub AddUser()
-        Mysql("replace into Users (UserName, Password) values ('tester', 'pa''ss')")
+        Mysql("replace into Users (UserName, Password) values ('tester', SHA2(CONCAT('tester', 'pa''ss'), 256))")
     End Sub
 
     Friend Sub CleanUp()
@@ -76,6 +76,7 @@ Public Module LoginTests
         AddUser()
         LoginAs("tester", "pa'ss")
         Check(Forms.MDI.Visible And Not Forms.frmLogin.Visible, "MDI should replace the login")
+        Check(Forms.frmLogin.txtUserName.ForeColor <> Forms.frmLogin.txtUserName.BackColor And Forms.frmLogin.txtPassword.ForeColor <> Forms.frmLogin.txtPassword.BackColor, "typed text is invisible")
         Same("Ready", Forms.MDI.lblStatus.Text, "status")
         Forms.MDI.mnuPatchPanel.PerformClick()
         Check(Forms.frmPanelPatch.Visible And Forms.frmPanelPatch.MdiParent Is Forms.MDI, "patch panel is an MDI child")

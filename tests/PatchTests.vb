@@ -88,9 +88,9 @@ Public Module PatchTests
         Check(Not ticks(0) And ticks.Skip(1).All(Function(t) t), "ticks flipped: " & String.Join(",", ticks))
     End Sub
 
-    Public Sub NewPatchNeedsTheHourPasswordAndIsSaved()
-        Check(Not OpenPatchMaster("wrong"), "a wrong password opened the patch form")
-        Check(OpenPatchMaster(HourPassword()), "the password of the hour did not open the patch form")
+    Public Sub NewPatchNeedsThePasswordAndIsSaved()
+        Check(Not OpenPatchMaster(Format(Now.Date, "ddMMyyyy") & Now.Hour), "the date and hour opened the patch form")
+        Check(OpenPatchMaster(PatchPassword), "the password did not open the patch form")
         With Forms.frmPatchMaster
             .txtSql.Text = "select 1"
             .txtTableView.Text = "T" & Token
@@ -105,7 +105,7 @@ Public Module PatchTests
     End Sub
 
     Public Sub FieldMakerAppendsAnAlterStatement()
-        OpenPatchMaster(HourPassword())
+        OpenPatchMaster(PatchPassword)
         Dim messages As New List(Of String)
         Forms.frmPatchMaster.txtSql.Text = "select 1"
         WithDialogs(Sub() Forms.frmPatchMaster.cmdNewField.PerformClick(),
@@ -130,7 +130,7 @@ Public Module PatchTests
         Dim id = AddPatches(1, "edit " & Token)
         Dim row = Refresh("edit " & Token).IndexOf(id)
         Check(Not OpenPatchMaster("", row), "an empty password opened the patch form")
-        Check(OpenPatchMaster(HourPassword(), row), "the patch form did not open")
+        Check(OpenPatchMaster(PatchPassword, row), "the patch form did not open")
         With Forms.frmPatchMaster
             Same(CStr(id), .txtPatchID.Text, "ID loaded")
             Same("edit " & Token, .txtPatchTitle.Text, "title loaded")
@@ -142,7 +142,7 @@ Public Module PatchTests
 
     Public Sub DeleteRemovesTheLoadedPatch()
         Dim id = AddPatches(1)
-        OpenPatchMaster(HourPassword())
+        OpenPatchMaster(PatchPassword)
         Forms.frmPatchMaster.Edit(id)
         WithDialogs(Sub() Forms.frmPatchMaster.cmdDelete.PerformClick(), Ok(New List(Of String)))
         Same(0, Mysql("select * from PatchMaster where PatchID = @0", id).Rows.Count, "rows left")
