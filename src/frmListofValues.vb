@@ -26,22 +26,22 @@ Public Class frmListofValues
         ElseIf e.KeyCode = Keys.Enter And shouldmove Then
             Dim drv As DataRowView
             Dim dr As DataRow
-            Dim lsd, lsd1 As String
+            Dim displayText, valueText As String
             drv = Me.lstItems.Items(Me.lstItems.SelectedIndex)
             dr = drv.Row
-            lsd = dr(Me.lstItems.DisplayMember).ToString()
+            displayText = dr(Me.lstItems.DisplayMember).ToString()
 
-            lsd1 = ""
+            valueText = ""
             If Me.lstItems.ValueMember <> "" Then
-                lsd1 = dr(Me.lstItems.ValueMember).ToString()
+                valueText = dr(Me.lstItems.ValueMember).ToString()
             End If
 
             ListOfValueItem = ""
             ListOfValueItemID = 0
-            ListOfValueItem = lsd
+            ListOfValueItem = displayText
 
             If Me.lstItems.ValueMember <> "" Then
-                ListOfValueItemID = CLng(lsd1)
+                ListOfValueItemID = CLng(valueText)
             End If
             Me.Close()
         End If
@@ -135,27 +135,25 @@ Err_Clear:
             Exit Sub
         End If
 
-        Dim str As String = ""
         Dim i As Integer
-        Dim i1 As Integer
-        i1 = 1
+        Dim matched As Integer
+        matched = 1
         With Me.lstItems
 
             For i = 0 To (.Items.Count - 1)
                 Dim drv As DataRowView
                 Dim dr As DataRow
-                Dim s As String = ""
+                Dim valueText As String = ""
                 drv = DirectCast(.Items(i), DataRowView)
                 dr = drv.Row
-                Dim ls As String
-                ls = dr(.DisplayMember).ToString()
+                Dim displayText As String
+                displayText = dr(.DisplayMember).ToString()
 
                 If Me.lstItems.ValueMember <> "" Then
-                    s = dr(.ValueMember).ToString()
+                    valueText = dr(.ValueMember).ToString()
                 End If
-                str = ls
-                If Not str.Length < txtSearch.TextLength Then
-                    If UCase(str.Substring(0, Me.txtSearch.TextLength)) = UCase(Me.txtSearch.Text) Then
+                If Not displayText.Length < txtSearch.TextLength Then
+                    If UCase(displayText.Substring(0, Me.txtSearch.TextLength)) = UCase(Me.txtSearch.Text) Then
                         ListOfValueItem = ""
                         ListOfValueItemID = 0
 
@@ -163,18 +161,18 @@ Err_Clear:
                         .SelectedIndex = i
                         .TopIndex = i
 
-                        ListOfValueItem = ls
+                        ListOfValueItem = displayText
                         If Me.lstItems.ValueMember <> "" Then
-                            ListOfValueItemID = CLng(s)
+                            ListOfValueItemID = CLng(valueText)
                         End If
-                        i1 = 1
+                        matched = 1
                         Exit For
-                    Else : i1 = 0 : End If
+                    Else : matched = 0 : End If
                 End If
             Next
         End With
 
-        If Me.txtSearch.TextLength > 0 And i1 = 0 Then
+        If Me.txtSearch.TextLength > 0 And matched = 0 Then
             Me.txtSearch.Text = Me.txtSearch.Text.Substring(0, Me.txtSearch.TextLength - 1)
         End If
 
@@ -188,22 +186,22 @@ Err_Clear:
         End If
         Dim drv As DataRowView
         Dim dr As DataRow
-        Dim lsd, lsd1 As String
+        Dim displayText, valueText As String
         drv = Me.lstItems.Items(Me.lstItems.SelectedIndex)
         dr = drv.Row
-        lsd = dr(Me.lstItems.DisplayMember).ToString()
+        displayText = dr(Me.lstItems.DisplayMember).ToString()
 
-        lsd1 = ""
+        valueText = ""
         If Me.lstItems.ValueMember <> "" Then
-            lsd1 = dr(Me.lstItems.ValueMember).ToString()
+            valueText = dr(Me.lstItems.ValueMember).ToString()
         End If
 
         ListOfValueItem = ""
         ListOfValueItemID = 0
-        ListOfValueItem = lsd
+        ListOfValueItem = displayText
 
         If Me.lstItems.ValueMember <> "" Then
-            ListOfValueItemID = CLng(lsd1)
+            ListOfValueItemID = CLng(valueText)
         End If
         Me.Close()
     End Sub

@@ -29,7 +29,7 @@ Partial Class frmPanelPatch
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
         Me.cmdRefresh = New System.Windows.Forms.ToolStripButton()
         Me.cmdCheckaAll = New System.Windows.Forms.ToolStripButton()
-        Me.cmdBackupDB = New System.Windows.Forms.ToolStripButton()
+        Me.cmdRunPatch = New System.Windows.Forms.ToolStripButton()
         Me.txtChallanDate = New System.Windows.Forms.DateTimePicker()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.txtSql = New System.Windows.Forms.TextBox()
@@ -101,7 +101,7 @@ Partial Class frmPanelPatch
         'ToolStrip1
         '
         Me.ToolStrip1.Font = New System.Drawing.Font("Segoe UI", 9.0!)
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cmdRefresh, Me.cmdCheckaAll, Me.cmdBackupDB})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cmdRefresh, Me.cmdCheckaAll, Me.cmdRunPatch})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Size = New System.Drawing.Size(677, 27)
@@ -124,13 +124,13 @@ Partial Class frmPanelPatch
         Me.cmdCheckaAll.Size = New System.Drawing.Size(91, 24)
         Me.cmdCheckaAll.Text = "Select All"
         '
-        'cmdBackupDB
+        'cmdRunPatch
         '
-        Me.cmdBackupDB.Image = CType(resources.GetObject("cmdBackupDB.Image"), System.Drawing.Image)
-        Me.cmdBackupDB.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.cmdBackupDB.Name = "cmdBackupDB"
-        Me.cmdBackupDB.Size = New System.Drawing.Size(93, 24)
-        Me.cmdBackupDB.Text = "Run Patch"
+        Me.cmdRunPatch.Image = CType(resources.GetObject("cmdRunPatch.Image"), System.Drawing.Image)
+        Me.cmdRunPatch.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.cmdRunPatch.Name = "cmdRunPatch"
+        Me.cmdRunPatch.Size = New System.Drawing.Size(93, 24)
+        Me.cmdRunPatch.Text = "Run Patch"
         '
         'txtChallanDate
         '
@@ -280,7 +280,7 @@ Partial Class frmPanelPatch
     Friend WithEvents Label1 As Label
     Friend WithEvents ToolStrip1 As ToolStrip
     Friend WithEvents cmdRefresh As ToolStripButton
-    Friend WithEvents cmdBackupDB As ToolStripButton
+    Friend WithEvents cmdRunPatch As ToolStripButton
     Friend WithEvents cmdCheckaAll As ToolStripButton
     Friend WithEvents chkLastTenOnly As CheckBox
 End Class

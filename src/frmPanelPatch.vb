@@ -114,22 +114,22 @@ Public Class frmPanelPatch
         Next
     End Sub
 
-    Private Sub cmdBackupDB_Click(sender As Object, e As EventArgs) Handles cmdBackupDB.Click
-        Dim vSever As String = ""
+    Private Sub cmdRunPatch_Click(sender As Object, e As EventArgs) Handles cmdRunPatch.Click
+        Dim vServer As String = ""
         Dim vSqlUser As String = ""
         Dim vSqlPass As String = ""
         Dim vSqlDB As String = ""
 
         With frmServerSelection
             .ShowDialog()
-            vSever = .propServerName
+            vServer = .propServerName
             vSqlUser = .PROPSERVER_SQL_USER_NAME
             vSqlPass = .PROPSERVER_SQL_USER_PASS
             vSqlDB = .PROPSERVER_SQL_DATABASE
         End With
         ' Close empties the server name; an empty Data Source would reach the local default server.
-        If vSever = "" Then Exit Sub
-        patchDatabaseUpdations(vSever, vSqlUser, vSqlPass, vSqlDB)
+        If vServer = "" Then Exit Sub
+        patchDatabaseUpdations(vServer, vSqlUser, vSqlPass, vSqlDB)
     End Sub
 
     Private Function patchDatabaseUpdations(ByVal vServerName As String, ByVal vsqlU As String, ByVal vsqlP As String, ByVal vsqlDB As String) As Boolean

@@ -33,7 +33,7 @@ Public Class frmServerSelection
         End If
     End Sub
 
-    Private Sub frmFieldMaker_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmServerSelection_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Each line of Elririo.txt becomes one server entry. Mono raises Load at each ShowDialog, so the
         ' list is filled anew.
         cboServerList.Items.Clear()

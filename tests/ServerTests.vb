@@ -62,7 +62,7 @@ Public Module ServerTests
     Private Function RunPatch(ParamArray dialogs As Action(Of Form)()) As String
         Dim grd = TickPatch()
         Dim result = ""
-        WithDialogs(Sub() Forms.frmPanelPatch.cmdBackupDB.PerformClick(), dialogs.Concat({Sub(d)
+        WithDialogs(Sub() Forms.frmPanelPatch.cmdRunPatch.PerformClick(), dialogs.Concat({Sub(d)
                                                                                               result = DirectCast(d, frmResult).txtResult.Text
                                                                                               DirectCast(d, frmResult).cmdOk.PerformClick()
                                                                                           End Sub}).ToArray())
@@ -92,7 +92,7 @@ Public Module ServerTests
         Dim messages As New List(Of String)
         TickPatch()
         Dim before = Marks("2011")
-        WithDialogs(Sub() Forms.frmPanelPatch.cmdBackupDB.PerformClick(),
+        WithDialogs(Sub() Forms.frmPanelPatch.cmdRunPatch.PerformClick(),
                     Sub(dialog)
                         With DirectCast(dialog, frmServerSelection)
                             .cboServerList.Text = ""
