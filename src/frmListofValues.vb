@@ -1,9 +1,5 @@
 Option Strict Off
 
-Imports System.Windows.Forms.ListBox
-Imports System
-Imports System.Threading.Thread
-
 Public Class frmListofValues
     Public cls As New Connection
 
@@ -74,7 +70,7 @@ Err_Clear:
         End If
 
         Me.cls.openConnection_sql(cls.SERVER_NAME, "Elririo", ConfigurationManager.AppSettings("SqlUser"), ConfigurationManager.AppSettings("SqlPassword"))
-        Dim vDs As New DataSet
+        Dim vDs As DataSet
         vDs = cls.Return_DataSet_Sql(ssql)
 
         Me.lstItems.DataSource = vDs.Tables(0)
@@ -97,14 +93,10 @@ Err_Clear:
     End Sub
 
     Public Sub AddListOfValuesForm(ByVal vsql As String)
-        Dim ssql As String
-        ssql = vsql
-
-        Dim vDs As New DataSet
+        Dim vDs As DataSet
         Me.cls.openConnection_sql(cls.SERVER_NAME, "Master", ConfigurationManager.AppSettings("SqlUser"), ConfigurationManager.AppSettings("SqlPassword"))
 
-        vDs = New DataSet
-        vDs = cls.Return_DataSet_Sql(ssql)
+        vDs = cls.Return_DataSet_Sql(vsql)
 
         Me.lstItems.DataSource = vDs.Tables(0)
         Me.lstItems.Refresh()

@@ -45,7 +45,7 @@ Public Class frmPanelPatch
 
         cls.AddGridCol(grd, cols.colStatus.ToString, "Status", 250, True, DataGridViewColumnSortMode.NotSortable, True, False, DataGridViewContentAlignment.MiddleLeft)
 
-        grd.Columns(7).DefaultCellStyle.WrapMode = DataGridViewTriState.True
+        grd.Columns(cols.colStatus).DefaultCellStyle.WrapMode = DataGridViewTriState.True
 
         grd.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
 
@@ -71,7 +71,7 @@ Public Class frmPanelPatch
             If chkLastTenOnly.Checked Then
                 sql &= " Order By PatchID Desc Limit 10"
             End If
-            Dim ds As New DataSet
+            Dim ds As DataSet
             cls.OpenConnection_Mysql()
             ds = cls.Return_DataSet_Mysql(sql)
 
@@ -136,20 +136,12 @@ Public Class frmPanelPatch
         Try
 
 
-            Dim DBBackupLocation As String = ""
-            Dim DBBackupName As String = ""
-            Dim DBName As String = ""
-            Dim fullBackupFileName As String = ""
             Dim Result As String = ""
-            Dim Mode As String = ""
-
-
-            Result = ""
 
             If vsqlDB = "" Then
                 cls.openConnection_sql(vServerName, "Master", vsqlU, vsqlP)
                 Dim sql As String = "Sp_helpDB"
-                Dim ds As New DataSet
+                Dim ds As DataSet
 
 
                 ds = cls.Return_DataSet_Sql(sql)

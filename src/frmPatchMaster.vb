@@ -43,10 +43,10 @@ Public Class frmPatchMaster
                 ' Dated comes from the local clock, not the date picker, and the update below
                 ' leaves it unchanged.
                 strSQL = "insert into PatchMaster (PatchTitle, Sql_, dbObject, Dated) Values ('" & MySqlHelper.EscapeString(txtPatchTitle.Text) & "', '" & MySqlHelper.EscapeString(txtSql.Text) & "','" & MySqlHelper.EscapeString(txtTableView.Text) & "','" & Format(Date.Now, "yyyy-MM-dd HH:mm") & "')"
-                cls.Execute_Mysql((strSQL))
+                cls.Execute_Mysql(strSQL)
             ElseIf Val(txtPatchID.Text) > 0 Then
                 strSQL = "Update PatchMaster set PatchTitle = '" & MySqlHelper.EscapeString(txtPatchTitle.Text) & "',  Sql_ = '" & MySqlHelper.EscapeString(txtSql.Text) & "',  dbObject = '" & MySqlHelper.EscapeString(txtTableView.Text) & "'  Where PatchID = " & Val(txtPatchID.Text)
-                cls.Execute_Mysql((strSQL))
+                cls.Execute_Mysql(strSQL)
             End If
             ' Clearing the ID returns the form to insert mode for the next save.
             txtPatchTitle.Clear()
@@ -68,7 +68,7 @@ Public Class frmPatchMaster
     Public Sub Edit(ByVal vID As Integer)
         cls.OpenConnection_Mysql()
         Dim strSQL As String = "Select * from PatchMaster Where PatchID = " & vID
-        Dim dtSet As New DataSet
+        Dim dtSet As DataSet
         dtSet = cls.Return_DataSet_Mysql(strSQL)
         If dtSet.Tables(0).Rows.Count > 0 Then
             txtPatchID.Text = dtSet.Tables(0).Rows(0)("PatchID")

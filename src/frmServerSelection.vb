@@ -20,7 +20,7 @@ Public Class frmServerSelection
             propServerName = cboServerList.Text
             ' Names over 30 characters take the admin login. A host name like "PC01" (4
             ' characters) takes the SA login.
-            If propServerName.ToString().Length > 30 Then
+            If propServerName.Length > 30 Then
                 PROPSERVER_SQL_USER_NAME = "admin"
                 PROPSERVER_SQL_USER_PASS = "<REMOTE_SQL_PASSWORD>"
                 PROPSERVER_SQL_DATABASE = txtCompSelection.Text
