@@ -1,4 +1,4 @@
-''' <summary>Jobs 1-3: start, log in, the main window.</summary>
+''' <summary>Start, log in, the main window.</summary>
 Public Module LoginTests
     Private Sub AddUser()
         Mysql("replace into Users (UserName, Password) values ('tester', SHA2(CONCAT('tester', 'pa''ss'), 256))")

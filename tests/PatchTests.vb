@@ -1,4 +1,4 @@
-''' <summary>Jobs 4-9: the patch library in frmPanelPatch, frmPatchMaster and frmFieldMaker.</summary>
+''' <summary>The patch library in frmPanelPatch, frmPatchMaster and frmFieldMaker.</summary>
 Public Module PatchTests
     Private ReadOnly Token As String = "tok" & Now.Ticks
 

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 
-''' <summary>Jobs 10-12: choosing a server and company, running patches, pick lists; through the stand-in.</summary>
+''' <summary>Choosing a server and company, running patches, pick lists; through the stand-in.</summary>
 Public Module ServerTests
     Private ReadOnly Token As String = "t" & Now.Ticks
     Private prepared As Boolean
