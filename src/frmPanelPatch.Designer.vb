@@ -30,7 +30,7 @@ Partial Class frmPanelPatch
         Me.cmdRefresh = New System.Windows.Forms.ToolStripButton()
         Me.cmdCheckaAll = New System.Windows.Forms.ToolStripButton()
         Me.cmdRunPatch = New System.Windows.Forms.ToolStripButton()
-        Me.txtChallanDate = New System.Windows.Forms.DateTimePicker()
+        Me.txtAsOnDate = New System.Windows.Forms.DateTimePicker()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.txtSql = New System.Windows.Forms.TextBox()
         Me.Label4 = New System.Windows.Forms.Label()
@@ -81,7 +81,7 @@ Partial Class frmPanelPatch
         Me.Panel1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.Panel1.Controls.Add(Me.chkLastTenOnly)
         Me.Panel1.Controls.Add(Me.ToolStrip1)
-        Me.Panel1.Controls.Add(Me.txtChallanDate)
+        Me.Panel1.Controls.Add(Me.txtAsOnDate)
         Me.Panel1.Controls.Add(Me.Label5)
         Me.Panel1.Controls.Add(Me.txtSql)
         Me.Panel1.Controls.Add(Me.Label4)
@@ -132,15 +132,15 @@ Partial Class frmPanelPatch
         Me.cmdRunPatch.Size = New System.Drawing.Size(93, 24)
         Me.cmdRunPatch.Text = "Run Patch"
         '
-        'txtChallanDate
+        'txtAsOnDate
         '
-        Me.txtChallanDate.CustomFormat = "dd/MM/yyyy"
-        Me.txtChallanDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.txtChallanDate.Location = New System.Drawing.Point(93, 32)
-        Me.txtChallanDate.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
-        Me.txtChallanDate.Name = "txtChallanDate"
-        Me.txtChallanDate.Size = New System.Drawing.Size(167, 22)
-        Me.txtChallanDate.TabIndex = 0
+        Me.txtAsOnDate.CustomFormat = "dd/MM/yyyy"
+        Me.txtAsOnDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.txtAsOnDate.Location = New System.Drawing.Point(93, 32)
+        Me.txtAsOnDate.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.txtAsOnDate.Name = "txtAsOnDate"
+        Me.txtAsOnDate.Size = New System.Drawing.Size(167, 22)
+        Me.txtAsOnDate.TabIndex = 0
         '
         'Label5
         '
@@ -268,7 +268,7 @@ Partial Class frmPanelPatch
     Friend WithEvents grd As DataGridView
     Friend WithEvents TableLayoutPanel1 As TableLayoutPanel
     Friend WithEvents Panel1 As Panel
-    Friend WithEvents txtChallanDate As DateTimePicker
+    Friend WithEvents txtAsOnDate As DateTimePicker
     Friend WithEvents Label5 As Label
     Friend WithEvents txtSql As TextBox
     Friend WithEvents Label4 As Label

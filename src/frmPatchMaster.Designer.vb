@@ -24,7 +24,7 @@ Partial Class frmPatchMaster
     Private Sub InitializeComponent()
         Me.cmdNewField = New System.Windows.Forms.Button()
         Me.cmdClose = New System.Windows.Forms.Button()
-        Me.txtChallanDate = New System.Windows.Forms.DateTimePicker()
+        Me.txtDated = New System.Windows.Forms.DateTimePicker()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.cmdDelete = New System.Windows.Forms.Button()
         Me.cmdSave = New System.Windows.Forms.Button()
@@ -68,15 +68,15 @@ Partial Class frmPatchMaster
         Me.cmdClose.Text = "Close"
         Me.cmdClose.UseVisualStyleBackColor = False
         '
-        'txtChallanDate
+        'txtDated
         '
-        Me.txtChallanDate.CustomFormat = "dd/MM/yyyy"
-        Me.txtChallanDate.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtChallanDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.txtChallanDate.Location = New System.Drawing.Point(80, 2)
-        Me.txtChallanDate.Name = "txtChallanDate"
-        Me.txtChallanDate.Size = New System.Drawing.Size(126, 20)
-        Me.txtChallanDate.TabIndex = 0
+        Me.txtDated.CustomFormat = "dd/MM/yyyy"
+        Me.txtDated.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtDated.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.txtDated.Location = New System.Drawing.Point(80, 2)
+        Me.txtDated.Name = "txtDated"
+        Me.txtDated.Size = New System.Drawing.Size(126, 20)
+        Me.txtDated.TabIndex = 0
         '
         'Panel1
         '
@@ -86,7 +86,7 @@ Partial Class frmPatchMaster
         Me.Panel1.Controls.Add(Me.Label4)
         Me.Panel1.Controls.Add(Me.cmdNewField)
         Me.Panel1.Controls.Add(Me.cmdClose)
-        Me.Panel1.Controls.Add(Me.txtChallanDate)
+        Me.Panel1.Controls.Add(Me.txtDated)
         Me.Panel1.Controls.Add(Me.Label5)
         Me.Panel1.Controls.Add(Me.txtTableView)
         Me.Panel1.Controls.Add(Me.Label3)
@@ -252,7 +252,7 @@ Partial Class frmPatchMaster
     End Sub
     Friend WithEvents cmdNewField As Button
     Friend WithEvents cmdClose As Button
-    Friend WithEvents txtChallanDate As DateTimePicker
+    Friend WithEvents txtDated As DateTimePicker
     Friend WithEvents Panel1 As Panel
     Friend WithEvents Label5 As Label
     Friend WithEvents txtSql As TextBox
